@@ -16,7 +16,7 @@ Public Class PrivacyForm
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         If _webView2Core IsNot Nothing AndAlso _webView2Core.CookieManager IsNot Nothing Then
-            Browser.BrowserWindow.CoreWebView2.CookieManager.DeleteAllCookies()
+            _webView2Core.CookieManager.DeleteAllCookies()
             LoadCookiesIntoDataGridView()
         Else
             MessageBox.Show("Browser engine or cookie manager not available.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -114,6 +114,17 @@ Public Class JobTests
             Assert.Empty(Rows(privacy.dgvCookies))
             Assert.Empty(browser.BrowserWindow.CoreWebView2.CookieManager.GetCookiesAsync(Nothing).Result)
             privacy.Close()
+
+            browser.BrowserWindow.CoreWebView2.Navigate(server.Prefixes.Single())
+            Dim other As New Microsoft.Web.WebView2.WinForms.WebView2()
+            other.EnsureCoreWebView2Async().Wait()
+            other.CoreWebView2.Navigate(server.Prefixes.Single())
+            privacy = New PrivacyForm(other.CoreWebView2)
+            privacy.Show()
+            privacy.Button1.PerformClick()
+            Assert.Empty(Rows(privacy.dgvCookies))
+            Assert.Equal(2, browser.BrowserWindow.CoreWebView2.CookieManager.GetCookiesAsync(Nothing).Result.Count)
+            privacy.Close()
             browser.Close()
         End Using
     End Sub
