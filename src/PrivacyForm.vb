@@ -1,7 +1,5 @@
 Imports System.Threading.Tasks
 Imports Microsoft.Web.WebView2.Core
-Imports Microsoft.Web.WebView2.WinForms
-Imports System.Windows.Forms
 
 ''' <summary>
 ''' Lists the cookies of the browser engine passed in, and can delete them all.
