@@ -22,7 +22,7 @@ Namespace Microsoft.Web.WebView2.Core
             Dim address As New Uri(uri)
             _DocumentTitle = ""
             Try
-                Dim request = CType(WebRequest.Create(address), HttpWebRequest)
+                Dim request = WebRequest.Create(address)
                 request.Headers("Cookie") = CookieManager.CookieHeader(address)
                 Using response = request.GetResponse(), reader As New StreamReader(response.GetResponseStream())
                     CookieManager.Keep(address, response.Headers("Set-Cookie"))
