@@ -5,9 +5,9 @@ Imports System.Threading.Tasks
 Imports J_Secure
 
 ''' <summary>
-''' One test a job of the program, through its forms as My.Application and My.Forms join them.
+''' One test for each thing the program does, through its forms as My.Application and My.Forms join them.
 ''' </summary>
-Public Class JobTests
+Public Class JSecureTests
     Implements IDisposable
 
     Private ReadOnly _isFirstRun As Boolean = J_Secure.My.MySettings.Default.IsFirstRun
